@@ -1,0 +1,142 @@
+Option Explicit On
+Imports System.IO
+Imports System.Xml
+Imports System.Windows.Forms
+Imports System.Reflection
+
+
+Public Module mIO
+
+
+
+
+    ''' <summary>
+    ''' Every key loaded here starts unvalidated. Write_TP_Reg_Settings saves only validated keys,
+    ''' so a reloaded key that is not validated again is left out of the next save.
+    ''' </summary>
+    Public Sub Load_TP_Reg_Settings()
+
+        Dim K As Integer
+        Dim xnc As XmlNodeList
+
+        Dim xmlDoc_Settings As XmlDocument = New XmlDocument()
+        ' No external DTDs or entities are fetched while the file loads.
+        xmlDoc_Settings.XmlResolver = Nothing
+        xmlDoc_Settings.Load(mDEFS.ValleRix_DATA_SETTINGS_FILE)
+
+        'first we get all NODES that are KEY
+        xnc = xmlDoc_Settings.GetElementsByTagName("KEY")
+
+        For K = 0 To xnc.Count - 1
+            mGENRTNS.Add_Key_To_RegKeysList(xnc.Item(K).InnerText)
+        Next
+
+    End Sub
+    ''' <summary>
+    ''' If the file is missing, the list is rebuilt with two placeholder entries. Otherwise each
+    ''' line is split on "\": field 0 is the name and field 1 is the description.
+    ''' </summary>
+    Public Sub Load_RV_descs_Data()
+        Dim RF_VarDescsLines() As String
+        Dim RF_VarDesc As mDEFS.typeRegVarDescData
+        Dim L As Integer
+
+        If File.Exists(mDEFS.RegVarDescsFile) = False Then
+            mDEFS.RegVarDescs = New List(Of mDEFS.typeRegVarDescData)
+            mGENRTNS.AddRegVarDescToList("Var_Name_1", "Var_Desc_1")    'muSt be the only list entry at this point
+            mGENRTNS.AddRegVarDescToList("Var_Name_2", "Var_Desc_2")
+            Exit Sub
+        End If
+
+        RF_VarDescsLines = System.IO.File.ReadAllLines(mDEFS.RegVarDescsFile)
+        mDEFS.RegVarDescs = New List(Of mDEFS.typeRegVarDescData)
+        ' A name repeated in the file keeps the description from its last line.
+        For L = 0 To RF_VarDescsLines.Count - 1 Step 1
+            With RF_VarDesc
+                .RegVarName = GetDataSubstr(RF_VarDescsLines(L), 0, "\")
+                .RegVarDesc = GetDataSubstr(RF_VarDescsLines(L), 1, "\")
+                mGENRTNS.AddRegVarDescToList(.RegVarName, .RegVarDesc)
+            End With
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds and overwrites the whole settings file. Only keys validated by the user and not
+    ''' marked bad are written. An empty list gives a file with just the TP_ADDED_KEYS root.
+    ''' </summary>
+    Public Sub Write_TP_Reg_Settings()    'writes out the many keys that were added outside 
+        Dim S As String
+        Dim K As Integer
+        Dim KeyPath As String
+        Dim isTPManagedFlag As Boolean
+        Dim ikv As typeTP_RegKey
+
+        S = "<?xml version=" + Chr(34) + "1.0" + Chr(34) + " encoding=" + Chr(34) + "utf-8" + Chr(34) + " ?>"
+        S = S + vbCrLf + "<TP_ADDED_KEYS>"
+
+        For K = 0 To mDEFS.TP_RegKeys.Count - 1
+            ikv = mDEFS.TP_RegKeys.Item(K)
+
+            If ikv.Key_ValidatedByUsr = False OrElse ikv.Key_IsBad Then GoTo NxtKeyEntry
+
+            KeyPath = ikv.Key_Path
+            isTPManagedFlag = False     'assume is not a running TP managed key; flag, if it is a known TP key
+
+            If isTPManagedFlag = True Then GoTo NxtKeyEntry     'these are KNOWN & ALREADY KNOWN so leave out, otherwise ADD
+
+            'this user added key must be recorded
+            S = S + vbCrLf + vbTab + vbTab + "<KEY>" + ikv.Key_Path + "</KEY>"
+
+NxtKeyEntry:
+        Next
+
+        S = S + vbCrLf + "</TP_ADDED_KEYS>"
+        ' If the write fails, SettingsChangedFlag stays set, so the changes still count as
+        ' unsaved.
+        Try
+            System.IO.File.WriteAllText(mDEFS.ValleRix_DATA_SETTINGS_FILE, S)
+            mDEFS.SettingsChangedFlag = False
+        Catch ex As Exception
+            MsgBox(ErrorStr(ex))
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Entries not validated by the user are not written. Each entry becomes a REGVAR element with
+    ''' NAME and DESC children under TP_REG_VARS.
+    ''' </summary>
+    Public Sub SaveRegVarDescs()
+        Dim S As String
+        Dim RegVarDesc As mDEFS.typeRegVarDescData
+        Dim K As Integer
+
+        If RVDesc_DataChanged = False Then Return
+
+        S = "<?xml version=" + Chr(34) + "1.0" + Chr(34) + " encoding=" + Chr(34) + "utf-8" + Chr(34) + " ?>"
+        S = S + vbCrLf + "<TP_REG_VARS>"
+
+        For K = 0 To mDEFS.RegVarDescs.Count - 1
+            RegVarDesc = mDEFS.RegVarDescs.Item(K)
+
+            If RegVarDesc.RegVar_ValidatedByUsr = False Then GoTo NxgDescEntry
+
+            S = S + vbCrLf + vbTab + "<REGVAR>"
+            S = S + vbCrLf + vbTab + vbTab + "<NAME>" + RegVarDesc.RegVarName + "</NAME>"
+            S = S + vbCrLf + vbTab + vbTab + "<DESC>" + RegVarDesc.RegVarDesc + "</DESC>"
+
+            S = S + vbCrLf + vbTab + "</REGVAR>"
+NxgDescEntry:
+        Next
+
+        S = S + vbCrLf + "</TP_REG_VARS>"
+        Try
+            System.IO.File.WriteAllText(RegVarDescsFile, S)
+        Catch ex As Exception
+            MsgBox(ErrorStr(ex))
+        End Try
+
+    End Sub
+
+End Module
