@@ -3,6 +3,10 @@ Imports System.IO
 
 Public Class frmMAIN
 
+    Shared Sub Main()
+        Application.Run(New frmMAIN)
+    End Sub
+
     ''' <summary>
     ''' Order matters. DoInit needs ValleRix_Location, BldSubKeyList needs TP_KEY, and
     ''' Merge_rvDesc_Data needs the list built by Load_RV_descs_Data.

@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 ''' Shared state for the whole tool; frmMAIN.DoInit sets the data-file paths below before any load
 ''' or save runs.
 ''' </summary>
-Public Module mDEFS
+Partial Public Module mDEFS
 
     Public ValleRix_Location As String
 
@@ -25,7 +25,6 @@ Public Module mDEFS
     Public RF_Studs_Now_Loaded As Boolean
 
     'RF_RegMgr related globals ***********************************************************************************************************************************************************
-    Public TP_KEY As RegistryKey
     Public TP_KEY_Settings As RegistryKey
 
     Public TP_KEY_Subkey_List As List(Of String)
@@ -49,7 +48,7 @@ Public Module mDEFS
     ''' This is a structure, so an item read from TP_RegKeys is a copy. A change only sticks when
     ''' the item is stored back by index.
     ''' </summary>
-    Public Structure typeTP_RegKey
+    Partial Public Structure typeTP_RegKey
         Dim Key_Path As String
         Dim Key_ValidatedByUsr As Boolean       'default is FALSE
         Dim Key_IsNew As Boolean
@@ -100,7 +99,7 @@ Public Module mDEFS
     Public RVDesc_DataChanged As Boolean
 
 
-    Public Structure typeRegVarDescData
+    Partial Public Structure typeRegVarDescData
         Dim RegVarName As String
         Dim RegVarDesc As String
         Dim RegVar_ValidatedByUsr As Boolean       'default is FALSE

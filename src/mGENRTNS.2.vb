@@ -1,4 +1,4 @@
-Module mGENRTNS
+Partial Module mGENRTNS
 
     ''' <summary>
     ''' Rebuilds TP_RegKeys from the values stored directly in the "Settings" subkey of TP_KEY;
@@ -12,7 +12,7 @@ Module mGENRTNS
 
         For Each sk As String In TP_KEY.GetSubKeyNames
 
-            If sk = "Settings" Then
+            If LCase(sk) = "settings" Then
                 Dim settingsKey As Microsoft.Win32.RegistryKey = TP_KEY.OpenSubKey(sk)
 
                 For Each vn As String In settingsKey.GetValueNames

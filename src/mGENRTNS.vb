@@ -1,22 +1,11 @@
-Public Module mGENRTNS
+Partial Public Module mGENRTNS
 
     ''' <summary>
-    ''' TP_KEY must be open before this runs. The list is replaced on each call and holds only the
-    ''' direct child key names, in the order the registry returns them.
+    ''' The MsgBox text for an exception caught while a data file is written.
     ''' </summary>
-    Public Sub BldSubKeyList()
-        Dim FoundKeys As String()
-        Dim K As Integer
-
-        FoundKeys = mDEFS.TP_KEY.GetSubKeyNames
-
-        mDEFS.TP_KEY_Subkey_List = New List(Of String)
-
-        For K = 0 To FoundKeys.Length - 1
-            mDEFS.TP_KEY_Subkey_List.Add(FoundKeys(K))
-        Next
-
-    End Sub
+    Public Function ErrorStr(ByVal ex As Exception) As String
+        Return "ERROR: " & ex.Message
+    End Function
 
     ''' <summary>
     ''' A name already in the list is overwritten in place with the new description and
@@ -102,28 +91,6 @@ Public Module mGENRTNS
         End With
 
     End Function
-    ''' <summary>
-    ''' Needs RegVarDescs already built by Load_RV_descs_Data. Only entries validated by the user
-    ''' are merged. SaveRegVarDescs then writes only if RVDesc_DataChanged is set.
-    ''' </summary>
-    Public Sub Merge_rvDesc_Data()  'this updates the current list i order to have teh latest rv descs
-        Dim NewData As Boolean = False
-        Dim K As Integer
-
-        Dim RF_RV_Desc As mDEFS.typeRegVarDescData
-
-        'add all the reg var desc data in the file to the FILE 
-        For K = 0 To mDEFS.RegVarDescs.Count - 1
-            RF_RV_Desc = mDEFS.RegVarDescs.Item(K)
-            If RF_RV_Desc.RegVar_ValidatedByUsr = True Then
-                Merge_RVDesc_Info_For_Var(RF_RV_Desc.RegVarName, RF_RV_Desc.RegVarDesc)
-            End If
-        Next
-
-        SaveRegVarDescs()
-
-    End Sub
-
     ''' <summary>
     ''' A duplicate path is ignored, and the existing entry keeps its own flags rather than the ones
     ''' passed here.

@@ -1,7 +1,7 @@
 Imports System.Xml
 Imports System.IO
 
-Module mIO
+Partial Module mIO
 
     '\\  This Module contains Input and Output procedures 
     '\\  that may be needed at (I assume) startUp.
@@ -10,11 +10,11 @@ Module mIO
 
         ' The list is emptied before loading, so a missing or malformed file leaves it empty when
         ' Load throws.
-        RegVarDescs = New List(Of typeRVdesc)
+        RegVarDescs = New List(Of typeRegVarDescData)
 
         Dim rddoc As XElement = XElement.Load(RegVarDescsFile)
 
-        Dim rvd As typeRVdesc
+        Dim rvd As typeRegVarDescData
 
         ' The descendant axis finds key elements at any depth, so the root name is not checked. A
         ' missing attribute gives Nothing.

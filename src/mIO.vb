@@ -5,61 +5,10 @@ Imports System.Windows.Forms
 Imports System.Reflection
 
 
-Public Module mIO
+Partial Public Module mIO
 
 
 
-
-    ''' <summary>
-    ''' Every key loaded here starts unvalidated. Write_TP_Reg_Settings saves only validated keys,
-    ''' so a reloaded key that is not validated again is left out of the next save.
-    ''' </summary>
-    Public Sub Load_TP_Reg_Settings()
-
-        Dim K As Integer
-        Dim xnc As XmlNodeList
-
-        Dim xmlDoc_Settings As XmlDocument = New XmlDocument()
-        ' No external DTDs or entities are fetched while the file loads.
-        xmlDoc_Settings.XmlResolver = Nothing
-        xmlDoc_Settings.Load(mDEFS.ValleRix_DATA_SETTINGS_FILE)
-
-        'first we get all NODES that are KEY
-        xnc = xmlDoc_Settings.GetElementsByTagName("KEY")
-
-        For K = 0 To xnc.Count - 1
-            mGENRTNS.Add_Key_To_RegKeysList(xnc.Item(K).InnerText)
-        Next
-
-    End Sub
-    ''' <summary>
-    ''' If the file is missing, the list is rebuilt with two placeholder entries. Otherwise each
-    ''' line is split on "\": field 0 is the name and field 1 is the description.
-    ''' </summary>
-    Public Sub Load_RV_descs_Data()
-        Dim RF_VarDescsLines() As String
-        Dim RF_VarDesc As mDEFS.typeRegVarDescData
-        Dim L As Integer
-
-        If File.Exists(mDEFS.RegVarDescsFile) = False Then
-            mDEFS.RegVarDescs = New List(Of mDEFS.typeRegVarDescData)
-            mGENRTNS.AddRegVarDescToList("Var_Name_1", "Var_Desc_1")    'muSt be the only list entry at this point
-            mGENRTNS.AddRegVarDescToList("Var_Name_2", "Var_Desc_2")
-            Exit Sub
-        End If
-
-        RF_VarDescsLines = System.IO.File.ReadAllLines(mDEFS.RegVarDescsFile)
-        mDEFS.RegVarDescs = New List(Of mDEFS.typeRegVarDescData)
-        ' A name repeated in the file keeps the description from its last line.
-        For L = 0 To RF_VarDescsLines.Count - 1 Step 1
-            With RF_VarDesc
-                .RegVarName = GetDataSubstr(RF_VarDescsLines(L), 0, "\")
-                .RegVarDesc = GetDataSubstr(RF_VarDescsLines(L), 1, "\")
-                mGENRTNS.AddRegVarDescToList(.RegVarName, .RegVarDesc)
-            End With
-        Next
-
-    End Sub
 
     ''' <summary>
     ''' Rebuilds and overwrites the whole settings file. Only keys validated by the user and not
