@@ -72,7 +72,6 @@ Public Class frmShowKeys
                         DGV2.Rows(SelectedRow).Selected = True
                         DGV2.FirstDisplayedScrollingRowIndex = SelectedRow
                         Me.SetBottomLabel("NORMAL")
-                        DataChanged = False
                     End If
                 End If
             End If
