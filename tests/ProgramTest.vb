@@ -1,10 +1,12 @@
 Imports System.IO
 
+' The tests share the registry and the program's module state, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Each test gets TP values of its own (named VRtest...) in TP's Settings, a ValleRix folder of its
 ''' own with a note file, and ValleRix's location pointed at it; all of it goes again afterwards.
 ''' </summary>
-<Collection("Registry")>
 Public MustInherit Class ProgramTest
     Implements IDisposable
 
