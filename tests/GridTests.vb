@@ -28,8 +28,8 @@ Public Class StartTests
         End Using
         Registry.CurrentUser.DeleteSubKeyTree("Software\GarvaNix")
         Try
-            Dim texts As List(Of String) = Answer("OK")
-            RunProgram(Sub(grid) opened = True)
+            Dim texts As List(Of String) = Nothing
+            RunProgram(Sub(grid) opened = True, Sub() texts = Answer("OK"))
             Assert.Equal({"ERROR: The common GarvaNix_Apps function has failed. Contact support"}, texts)
             Assert.False(opened)
         Finally
@@ -44,8 +44,8 @@ Public Class StartTests
     Public Sub Start_without_the_data_folder_is_a_terminal_error()
         Directory.Delete(Path.Combine(Folder, "ValleRix_DATA"), True)
         Dim opened As Boolean = False
-        Dim texts As List(Of String) = Answer("OK")
-        RunProgram(Sub(grid) opened = True)
+        Dim texts As List(Of String) = Nothing
+        RunProgram(Sub(grid) opened = True, Sub() texts = Answer("OK"))
         Assert.StartsWith("Terminal Error!", texts.Single())
         Assert.False(opened)
     End Sub

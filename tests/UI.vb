@@ -9,16 +9,18 @@ Module UI
     ''' <summary>
     ''' Runs Sub Main on a thread of its own (so it gets fresh default forms), runs Steps on the grid
     ''' once it is shown, closes the grid if Steps left it open, and waits till the program ends.
+    ''' AtStart runs first on that thread, whose message loop alone drives the timers it sets.
     ''' </summary>
-    Sub RunProgram(Optional ByVal steps As Action(Of frmShowKeys) = Nothing)
+    Sub RunProgram(ByVal steps As Action(Of frmShowKeys), Optional ByVal atStart As Action = Nothing)
         Dim failure As Exception = Nothing
         Dim t As New Threading.Thread(
             Sub()
                 Try
-                    If steps IsNot Nothing Then WhenOpen(Of frmShowKeys)(Sub(grid)
-                                                                            steps(grid)
-                                                                            If grid.Visible Then grid.Close()
-                                                                        End Sub)
+                    If atStart IsNot Nothing Then atStart()
+                    WhenOpen(Of frmShowKeys)(Sub(grid)
+                                                 steps(grid)
+                                                 If grid.Visible Then grid.Close()
+                                             End Sub)
                     frmMAIN.Main()
                 Catch ex As Exception
                     failure = ex
