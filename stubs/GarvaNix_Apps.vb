@@ -1,6 +1,5 @@
 ' Stand-in for the maker's common GarvaNix_Apps library, which can't be had here. It is compiled
 ' into ValleRix and holds only the two members that frmMAIN calls; both read HKCU\Software\GarvaNix.
-Imports Microsoft.Win32
 
 Public Module GarvaNix_Apps
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Jobs 1 to 3: the start, the key grid, and showing or hiding the obsolete rows.
 ''' </summary>

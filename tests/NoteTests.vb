@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Jobs 4 to 7: editing a note, saving the notes, closing without saving, deleting an obsolete row.
 ''' </summary>

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ' The tests share the registry and the program's module state, so they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

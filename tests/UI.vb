@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Drives ValleRix the way its user does: the program starts through its own Sub Main, and timers on
 ''' its UI thread act on the forms and message boxes it opens, as a user would click them.

@@ -2,7 +2,6 @@
 ' writes each of its default Settings values that is missing; like the install, it records the
 ' folder it is given as ValleRix's location (loc).
 ' Use: mono TP.exe <ValleRix folder>
-Imports Microsoft.Win32
 
 Module TP
 
