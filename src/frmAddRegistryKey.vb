@@ -20,7 +20,7 @@ Public Class frmAddRegistryKey
 
     Private Sub cmbAddKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAddKey.Click
         Dim key As RegistryKey
-        Dim strtemp, strKeyValueKind As String
+        Dim strtemp As Object, strKeyValueKind As String
         Dim r As mDEFS.typeTP_RegKey
 
         ' --- check input - KEY name and KEY value; must both be entered ---
@@ -37,9 +37,9 @@ Public Class frmAddRegistryKey
         ' --- open the 'settings' subkey within the 'TP_key' key ---
         key = TP_KEY.OpenSubKey("settings", True)
         ' --- Before adding new KEY, check for existing KEY name in the TP REGISTRY --- 
-        strtemp = CStr(key.GetValue(tbxKeyName.Text))
-        ' GetValue returns Nothing when the name is absent, and CStr passes Nothing through, so
-        ' any non-Nothing result means the name is already taken.
+        strtemp = key.GetValue(tbxKeyName.Text)
+        ' GetValue returns Nothing when the name is absent, so any non-Nothing result (of any
+        ' kind) means the name is already taken.
         If Not IsNothing(strtemp) Then
             MsgBox("KEY: '" + tbxKeyName.Text + "' already exists in TP Registry Settings; ADD cancelled")
             Exit Sub
@@ -51,13 +51,13 @@ Public Class frmAddRegistryKey
             ' that was tried even when the write throws.
             If rbREG_BINARY.Checked Then
                 strKeyValueKind = "Binary"
-                key.SetValue(tbxKeyName.Text, tbxKeyValue.Text, RegistryValueKind.Binary)
+                key.SetValue(tbxKeyName.Text, RegValueFromText(tbxKeyValue.Text, RegistryValueKind.Binary), RegistryValueKind.Binary)
             ElseIf rbREG_EXPAND_SZ.Checked Then
                 strKeyValueKind = "ExpandedString"
                 key.SetValue(tbxKeyName.Text, tbxKeyValue.Text, RegistryValueKind.ExpandString)
             ElseIf rbREG_MULTI_SZ.Checked Then
                 strKeyValueKind = "MultiString"
-                key.SetValue(tbxKeyName.Text, tbxKeyValue.Text, RegistryValueKind.MultiString)
+                key.SetValue(tbxKeyName.Text, RegValueFromText(tbxKeyValue.Text, RegistryValueKind.MultiString), RegistryValueKind.MultiString)
             ElseIf rbREG_QWORD.Checked Then
                 strKeyValueKind = "Qword"
                 key.SetValue(tbxKeyName.Text, tbxKeyValue.Text, RegistryValueKind.QWord)
@@ -81,7 +81,7 @@ Public Class frmAddRegistryKey
         End Try
 
         ' --- Confirm the existance of the new KEY name and value. The ADD may have failed ---
-        strtemp = CStr(key.GetValue(tbxKeyName.Text))
+        strtemp = key.GetValue(tbxKeyName.Text)
         ' The value is read back so that a write that did not raise an exception but stored
         ' nothing is still reported.
         If IsNothing(strtemp) Then

@@ -186,14 +186,14 @@ Public Class frmShowKeys
         Dim regSettings As RegistryKey = TP_KEY.OpenSubKey("settings", True)
         ' GetValue returns this default text when the name is absent, so a value whose first 8
         ' characters are "ERROR: '" is treated as not found.
-        If Strings.Left(CType(regSettings.GetValue(TargetKey, "ERROR: '" & TargetKey & "' not found."), String), 8) = "ERROR: '" Then
+        If Strings.Left(Convert.ToString(regSettings.GetValue(TargetKey, "ERROR: '" & TargetKey & "' not found.")), 8) = "ERROR: '" Then
             'not found
             MsgBox("KEY: '" & TargetKey & "' not found - Delete failed")
             regSettings.Close()
             Exit Sub
         End If
         regSettings.DeleteValue(TargetKey)
-        If Strings.Left(CType(regSettings.GetValue(TargetKey, "ERROR: '" & TargetKey & "' not found."), String), 8) = "ERROR: '" Then
+        If Strings.Left(Convert.ToString(regSettings.GetValue(TargetKey, "ERROR: '" & TargetKey & "' not found.")), 8) = "ERROR: '" Then
             'not found
             MsgBox("Delete successsful")
             regSettings.Close()
@@ -213,7 +213,7 @@ Public Class frmShowKeys
 
     Private Sub ChangeValueInREGISTRYToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ChangeValueInREGISTRYToolStripMenuItem.Click
         Dim regSettings As RegistryKey
-        Dim OldValue As String
+        Dim OldValue As Object
         Dim regKey As String
         Dim rktemp As typeTP_RegKey
         Dim ix As Integer
@@ -233,7 +233,7 @@ Public Class frmShowKeys
         End If
         Dim VK As Microsoft.Win32.RegistryValueKind
         ' The existing kind is reused so the new text is written back as the same registry type.
-        ' Text that cannot convert to that kind makes SetValue throw, which is caught below.
+        ' Text that cannot convert to that kind makes the write throw, which is caught below.
         VK = regSettings.GetValueKind(regKey)
         Select Case VK
             Case RegistryValueKind.Unknown
@@ -257,7 +257,7 @@ Public Class frmShowKeys
             Exit Sub
         End If
         Try
-            regSettings.SetValue(regKey, NewRegValue, VK)
+            regSettings.SetValue(regKey, RegValueFromText(NewRegValue, VK), VK)
         Catch ex As System.Exception
             MsgBox("Ut-oh" & vbCrLf &
                    "Looks like you tried to change the VALUE of the key to something that does not match the key's VALUEKIND ('" & VKname & "')" & vbCrLf & vbCrLf &

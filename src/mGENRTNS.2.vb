@@ -18,8 +18,12 @@ Partial Module mGENRTNS
                 For Each vn As String In settingsKey.GetValueNames
 
                     ' DWord and QWord values become decimal text, so a DWord of 10 is stored as
-                    ' "10".
-                    Dim v As String = CStr(settingsKey.GetValue(vn))
+                    ' "10". Binary values become hex bytes ("01-02-FF"), MultiString values one
+                    ' string a line: the text forms that RegValueFromText reads back.
+                    Dim o As Object = settingsKey.GetValue(vn)
+                    If TypeOf o Is Byte() Then o = BitConverter.ToString(o)
+                    If TypeOf o Is String() Then o = Join(o, vbCrLf)
+                    Dim v As String = CStr(o)
 
                     Dim tkTemp As typeTP_RegKey = Nothing
 

@@ -8,6 +8,16 @@ Partial Public Module mGENRTNS
     End Function
 
     ''' <summary>
+    ''' The value to write for Text typed for a value of Kind: hex bytes ("01-02-FF") for Binary, one
+    ''' string a line for MultiString, the text itself for the other kinds.
+    ''' </summary>
+    Public Function RegValueFromText(ByVal Text As String, ByVal Kind As Microsoft.Win32.RegistryValueKind) As Object
+        If Kind = Microsoft.Win32.RegistryValueKind.Binary Then Return Array.ConvertAll(Split(Text, "-"), Function(h) Convert.ToByte(h, 16))
+        If Kind = Microsoft.Win32.RegistryValueKind.MultiString Then Return Text.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Return Text
+    End Function
+
+    ''' <summary>
     ''' A name already in the list is overwritten in place with the new description and
     ''' RegVarValidated. A new name is always added as validated, whatever RegVarValidated says.
     ''' </summary>

@@ -78,6 +78,14 @@ Public Class KeyGridTests
     End Sub
 
     <Fact>
+    Public Sub Grid_shows_binary_and_multi_string_values_as_text()
+        AddArrayValues()
+        Dim values As String() = Nothing
+        RunProgram(Sub(grid) values = {Cell(grid, "VRtestE_Bytes", 3), Cell(grid, "VRtestF_Lines", 3)})
+        Assert.Equal({"01-02-FF", "a.txt" & vbCrLf & "b.txt"}, values)
+    End Sub
+
+    <Fact>
     Public Sub Alt_O_shows_the_obsolete_rows_and_again_hides_them()
         Dim seen As New List(Of Boolean)
         RunProgram(Sub(grid)

@@ -35,6 +35,16 @@ Public MustInherit Class ProgramTest
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Adds a Binary value (01-02-FF) and a MultiString value (a.txt, b.txt) to TP's Settings.
+    ''' </summary>
+    Protected Sub AddArrayValues()
+        Using settings As RegistryKey = Registry.CurrentUser.OpenSubKey(SettingsPath, True)
+            settings.SetValue("VRtestE_Bytes", New Byte() {1, 2, 255}, RegistryValueKind.Binary)
+            settings.SetValue("VRtestF_Lines", {"a.txt", "b.txt"}, RegistryValueKind.MultiString)
+        End Using
+    End Sub
+
     Function Setting(ByVal name As String) As Object
         Using settings As RegistryKey = Registry.CurrentUser.OpenSubKey(SettingsPath)
             Return settings.GetValue(name)

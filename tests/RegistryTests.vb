@@ -38,6 +38,21 @@ Public Class ChangeValueTests
     End Sub
 
     <Theory>
+    <InlineData("VRtestE_Bytes", "BINARY", "01-02-FF", "0A-0B", New Byte() {10, 11})>
+    <InlineData("VRtestF_Lines", "MULTISTRING", "a.txt" & vbCrLf & "b.txt", "x" & vbLf & "y", New String() {"x", "y"})>
+    Public Sub Change_value_of_a_binary_or_multi_string_value_keeps_its_kind(ByVal key As String, ByVal kind As String, ByVal old As String, ByVal newValue As String, ByVal expected As Object)
+        AddArrayValues()
+        Dim seen As List(Of String) = Nothing, value As String = Nothing
+        RunProgram(Sub(grid)
+                       seen = ChangeValue(grid, key, newValue)
+                       value = Cell(grid, key, 3)
+                   End Sub)
+        Assert.Equal({"(ValueKind = '" & kind & "' - this cannot be changed)", old}, seen.Take(2))
+        Assert.Equal(expected, Setting(key))
+        Assert.Equal(newValue, value)
+    End Sub
+
+    <Theory>
     <InlineData("", "No 'New Value' entered; Change cancelled")>
     <InlineData("abc", "Ut-oh")>
     Public Sub Change_value_refuses_an_empty_or_unfit_value(ByVal newValue As String, ByVal message As String)
@@ -77,17 +92,20 @@ End Class
 Public Class DeleteValueTests
     Inherits ProgramTest
 
-    <Fact>
-    Public Sub Delete_value_after_Yes_removes_it_from_the_registry_and_the_grid()
+    <Theory>
+    <InlineData("VRtestC_Big")>
+    <InlineData("VRtestE_Bytes")>
+    Public Sub Delete_value_after_Yes_removes_it_from_the_registry_and_the_grid(ByVal key As String)
+        AddArrayValues()
         Dim texts As List(Of String) = Nothing, row As DataGridViewRow = Nothing
         RunProgram(Sub(grid)
                        texts = Answer("Yes", "OK")
-                       RightClick(grid, "VRtestC_Big", 2)
+                       RightClick(grid, key, 2)
                        Choose(grid, grid.DeleteKeyFromTPREGISTRYToolStripMenuItem)
-                       row = RowOf(grid, "VRtestC_Big")
+                       row = RowOf(grid, key)
                    End Sub)
         Assert.Equal("Delete successsful", texts(1))
-        Assert.Null(Setting("VRtestC_Big"))
+        Assert.Null(Setting(key))
         Assert.Null(row)
     End Sub
 
@@ -143,12 +161,26 @@ Public Class AddValueTests
         Assert.Null(Setting("VRtestD_New"))
     End Sub
 
-    <Fact>
-    Public Sub Add_value_refuses_a_name_already_there()
+    <Theory>
+    <InlineData("BINARY", "01-02-FF", New Byte() {1, 2, 255})>
+    <InlineData("MULTI_SZ", "a.txt", New String() {"a.txt"})>
+    Public Sub Add_value_of_a_binary_or_multi_string_kind_writes_that_kind(ByVal kind As String, ByVal value As String, ByVal expected As Object)
         Dim seen As List(Of String) = Nothing
-        RunProgram(Sub(grid) seen = AddKey(grid, "VRtestA_Name", "beta", "SZ"))
-        Assert.Equal("KEY: 'VRtestA_Name' already exists in TP Registry Settings; ADD cancelled", seen(1))
-        Assert.Equal("alpha", Setting("VRtestA_Name"))
+        RunProgram(Sub(grid) seen = AddKey(grid, "VRtestD_New", value, kind))
+        Assert.Single(seen)
+        Assert.Equal(expected, Setting("VRtestD_New"))
+    End Sub
+
+    <Theory>
+    <InlineData("VRtestA_Name")>
+    <InlineData("VRtestE_Bytes")>
+    Public Sub Add_value_refuses_a_name_already_there(ByVal name As String)
+        AddArrayValues()
+        Dim before As Object = Setting(name)
+        Dim seen As List(Of String) = Nothing
+        RunProgram(Sub(grid) seen = AddKey(grid, name, "beta", "SZ"))
+        Assert.Equal("KEY: '" & name & "' already exists in TP Registry Settings; ADD cancelled", seen(1))
+        Assert.Equal(before, Setting(name))
     End Sub
 
     <Fact>
