@@ -42,6 +42,7 @@ Public Class frmAddRegistryKey
         ' kind) means the name is already taken.
         If Not IsNothing(strtemp) Then
             MsgBox("KEY: '" + tbxKeyName.Text + "' already exists in TP Registry Settings; ADD cancelled")
+            key.Close()
             Exit Sub
         End If
 
@@ -77,6 +78,7 @@ Public Class frmAddRegistryKey
                    + "That is not allowed; try changing the VALUE to one that matches the VALUEKIND for this key" + vbCrLf _
                    + "  or choose a VALUEKIND that matches the VALUE's data type" + vbCrLf + vbCrLf _
                    + "Here is the Windows error description:" + vbCrLf + vbCrLf + ex.Message)
+            key.Close()
             Exit Sub
         End Try
 
@@ -87,6 +89,7 @@ Public Class frmAddRegistryKey
         If IsNothing(strtemp) Then
             lblmsg.Text = "KEY: '" + tbxKeyName.Text + "' Not found in TP Registry Settings"
             lblmsg.Text += vbCrLf + " The ADD must have failed"
+            key.Close()
             Exit Sub
         End If
 

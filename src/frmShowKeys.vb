@@ -229,6 +229,7 @@ Public Class frmShowKeys
         OldValue = regSettings.GetValue(regKey) ' open the settings branch for writing; get the old Value
         If IsNothing(OldValue) Then
             MsgBox("KEY: '" & DGV2.Rows(SelectedRow).Cells(2).Value & "' not found in TP Registry; Change cancelled")
+            regSettings.Close()
             Exit Sub
         End If
         Dim VK As Microsoft.Win32.RegistryValueKind
@@ -254,6 +255,7 @@ Public Class frmShowKeys
         ' An empty value is rejected only after the existing value and its kind have been read.
         If IsNothing(NewRegValue) OrElse NewRegValue = "" Then
             MsgBox("No 'New Value' entered; Change cancelled")
+            regSettings.Close()
             Exit Sub
         End If
         Try
@@ -264,8 +266,10 @@ Public Class frmShowKeys
                    " (for example: did you try to set the VALUE of the key with a numeric VALUEKIND to a non-numeric value?)" & vbCrLf & vbCrLf &
                    "That is not allowed; try changing the VALUE to one that matches the VALUEKIND for this key" & vbCrLf & vbCrLf &
                    "Here is the Windows error description:" & vbCrLf & vbCrLf & ex.Message)
+            regSettings.Close()
             Exit Sub
         End Try
+        regSettings.Close()
         MsgBox("'" & regKey & "' set to a VALUE of: '" & NewRegValue _
                & " with a ValueKind of '" & VKname & "' in TP Registry Settings")
         ix = GetRKix(regKey)  'update the tp_regkeys structure

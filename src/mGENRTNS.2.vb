@@ -55,6 +55,7 @@ Partial Module mGENRTNS
                     TP_RegKeys.Add(tkTemp)
 
                 Next
+                settingsKey.Close()
 
 
             End If
