@@ -101,6 +101,9 @@ Public Class frmShowKeys
                             Me.CMS.Items(2).Visible = True
                             Me.CMS.Items(3).Visible = True
                         End If
+                    Else
+                        Me.CMS.Items(2).Visible = True
+                        Me.CMS.Items(3).Visible = True
                     End If
                     Me.CMS.Show(System.Windows.Forms.Cursor.Position)
                 End If
