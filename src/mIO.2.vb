@@ -43,10 +43,10 @@ Partial Module mIO
 
             rkey.rkKeyname = CStr(nr.@keyname)  '  XML attribute axis property
             rkey.rkDesc = CStr(nr.@keydesc)
-            ' Value is the element's whole text, including the line break SaveSettings writes
-            ' after the value. The value type and obsolete mark are not stored, so they keep their
-            ' defaults.
+            ' Value is the element's whole text, less the line break SaveSettings writes after the
+            ' value. The value type and obsolete mark are not stored, so they keep their defaults.
             rkey.rkValue = CStr(nr.Value)
+            If rkey.rkValue.EndsWith(vbLf) Then rkey.rkValue = Left(rkey.rkValue, Len(rkey.rkValue) - 1)
 
             TP_RegKeys.Add(rkey)
         Next

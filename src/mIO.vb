@@ -35,7 +35,7 @@ Partial Public Module mIO
             If isTPManagedFlag = True Then GoTo NxtKeyEntry     'these are KNOWN & ALREADY KNOWN so leave out, otherwise ADD
 
             'this user added key must be recorded
-            S = S + vbCrLf + vbTab + vbTab + "<KEY>" + ikv.Key_Path + "</KEY>"
+            S = S + vbCrLf + vbTab + vbTab + "<KEY>" + System.Security.SecurityElement.Escape(ikv.Key_Path) + "</KEY>"
 
 NxtKeyEntry:
         Next
@@ -72,8 +72,8 @@ NxtKeyEntry:
             If RegVarDesc.RegVar_ValidatedByUsr = False Then GoTo NxgDescEntry
 
             S = S + vbCrLf + vbTab + "<REGVAR>"
-            S = S + vbCrLf + vbTab + vbTab + "<NAME>" + RegVarDesc.RegVarName + "</NAME>"
-            S = S + vbCrLf + vbTab + vbTab + "<DESC>" + RegVarDesc.RegVarDesc + "</DESC>"
+            S = S + vbCrLf + vbTab + vbTab + "<NAME>" + System.Security.SecurityElement.Escape(RegVarDesc.RegVarName) + "</NAME>"
+            S = S + vbCrLf + vbTab + vbTab + "<DESC>" + System.Security.SecurityElement.Escape(RegVarDesc.RegVarDesc) + "</DESC>"
 
             S = S + vbCrLf + vbTab + "</REGVAR>"
 NxgDescEntry:
