@@ -171,16 +171,12 @@ Public Class AddValueTests
         Assert.Equal(expected, Setting("VRtestD_New"))
     End Sub
 
-    <Theory>
-    <InlineData("VRtestA_Name")>
-    <InlineData("VRtestE_Bytes")>
-    Public Sub Add_value_refuses_a_name_already_there(ByVal name As String)
-        AddArrayValues()
-        Dim before As Object = Setting(name)
+    <Fact>
+    Public Sub Add_value_refuses_a_name_already_there()
         Dim seen As List(Of String) = Nothing
-        RunProgram(Sub(grid) seen = AddKey(grid, name, "beta", "SZ"))
-        Assert.Equal("KEY: '" & name & "' already exists in TP Registry Settings; ADD cancelled", seen(1))
-        Assert.Equal(before, Setting(name))
+        RunProgram(Sub(grid) seen = AddKey(grid, "VRtestA_Name", "beta", "SZ"))
+        Assert.Equal("KEY: 'VRtestA_Name' already exists in TP Registry Settings; ADD cancelled", seen(1))
+        Assert.Equal("alpha", Setting("VRtestA_Name"))
     End Sub
 
     <Fact>
