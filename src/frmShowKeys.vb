@@ -93,17 +93,17 @@ Public Class frmShowKeys
                     ' Only show the Delete menu item if this row is an 'OBS' one
                     If DGV2.Columns(1).Visible Then
                         If DGV2.Rows(SelectedRow).Cells(1).Value = "O" Then
-                            Me.CMS.Items(0).Visible = True
-                            Me.CMS.Items(2).Visible = False
-                            Me.CMS.Items(3).Visible = False
+                            Me.DeleteOBSrow.Visible = True
+                            Me.ChangeValueInREGISTRYToolStripMenuItem.Visible = False
+                            Me.DeleteKeyFromTPREGISTRYToolStripMenuItem.Visible = False
                         Else
-                            Me.CMS.Items(0).Visible = False
-                            Me.CMS.Items(2).Visible = True
-                            Me.CMS.Items(3).Visible = True
+                            Me.DeleteOBSrow.Visible = False
+                            Me.ChangeValueInREGISTRYToolStripMenuItem.Visible = True
+                            Me.DeleteKeyFromTPREGISTRYToolStripMenuItem.Visible = True
                         End If
                     Else
-                        Me.CMS.Items(2).Visible = True
-                        Me.CMS.Items(3).Visible = True
+                        Me.ChangeValueInREGISTRYToolStripMenuItem.Visible = True
+                        Me.DeleteKeyFromTPREGISTRYToolStripMenuItem.Visible = True
                     End If
                     Me.CMS.Show(System.Windows.Forms.Cursor.Position)
                 End If
