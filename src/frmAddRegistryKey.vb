@@ -14,13 +14,13 @@ Public Class frmAddRegistryKey
 
     End Sub
 
-    Private Sub cmbCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbExit.Click
+    Private Sub cmbExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbExit.Click
         Me.Close()
     End Sub
 
     Private Sub cmbAddKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAddKey.Click
         Dim key As RegistryKey
-        Dim strtemp As Object, strKeyValueKind As String
+        Dim valtemp As Object, strKeyValueKind As String
         Dim r As mDEFS.typeTP_RegKey
 
         ' --- check input - KEY name and KEY value; must both be entered ---
@@ -37,10 +37,10 @@ Public Class frmAddRegistryKey
         ' --- open the 'settings' subkey within the 'TP_key' key ---
         key = TP_KEY.OpenSubKey("settings", True)
         ' --- Before adding new KEY, check for existing KEY name in the TP REGISTRY --- 
-        strtemp = key.GetValue(tbxKeyName.Text)
+        valtemp = key.GetValue(tbxKeyName.Text)
         ' GetValue returns Nothing when the name is absent, so any non-Nothing result (of any
         ' kind) means the name is already taken.
-        If Not IsNothing(strtemp) Then
+        If Not IsNothing(valtemp) Then
             MsgBox("KEY: '" + tbxKeyName.Text + "' already exists in TP Registry Settings; ADD cancelled")
             key.Close()
             Exit Sub
@@ -83,10 +83,10 @@ Public Class frmAddRegistryKey
         End Try
 
         ' --- Confirm the existance of the new KEY name and value. The ADD may have failed ---
-        strtemp = key.GetValue(tbxKeyName.Text)
+        valtemp = key.GetValue(tbxKeyName.Text)
         ' The value is read back so that a write that did not raise an exception but stored
         ' nothing is still reported.
-        If IsNothing(strtemp) Then
+        If IsNothing(valtemp) Then
             lblmsg.Text = "KEY: '" + tbxKeyName.Text + "' Not found in TP Registry Settings"
             lblmsg.Text += vbCrLf + " The ADD must have failed"
             key.Close()

@@ -158,7 +158,7 @@ Public Class frmShowKeys
         End If
     End Sub
 
-    Private Sub DeleteRowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DeleteOBSrow.Click
+    Private Sub DeleteOBSrow_Click(sender As System.Object, e As System.EventArgs) Handles DeleteOBSrow.Click
         ' This repeats the menu rule in case the item is reached on a non-OBS row.
         If DGV2.Rows(SelectedRow).Cells(1).Value <> "O" Then
             MsgBox("Cannot delete a non-OBS row", , "Not allowed")

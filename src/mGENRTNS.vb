@@ -31,7 +31,7 @@ Partial Public Module mGENRTNS
             RegVarDescData = mDEFS.RegVarDescs(K)
             If RegVarDescData.RegVarName = RegVarName Then
                 IsExistingVal = True
-                Load_RegVarDesc_dataByIdx(RegVarDescData, RegVarName, RegVarDesc, RegVarValidated)
+                Load_RegVarDesc_data(RegVarDescData, RegVarName, RegVarDesc, RegVarValidated)
                 ' The struct was copied out of the list, so storing it back by index is what keeps
                 ' the change.
                 mDEFS.RegVarDescs(K) = RegVarDescData
@@ -40,7 +40,7 @@ Partial Public Module mGENRTNS
         Next
 
         If IsExistingVal = False Then
-            Load_RegVarDesc_dataByIdx(RegVarDescData, RegVarName, RegVarDesc, True)
+            Load_RegVarDesc_data(RegVarDescData, RegVarName, RegVarDesc, True)
             mDEFS.RegVarDescs.Add(RegVarDescData)
         End If
 
@@ -48,7 +48,7 @@ Partial Public Module mGENRTNS
     ''' <summary>
     ''' ByRef so the caller's struct copy is filled. The list itself is not touched here.
     ''' </summary>
-    Public Sub Load_RegVarDesc_dataByIdx(ByRef RegVarDescData As mDEFS.typeRegVarDescData, ByVal RegVarName As String, ByVal RegVarDesc As String, ByVal RegVarValidated As Boolean)   'just loads the data
+    Public Sub Load_RegVarDesc_data(ByRef RegVarDescData As mDEFS.typeRegVarDescData, ByVal RegVarName As String, ByVal RegVarDesc As String, ByVal RegVarValidated As Boolean)   'just loads the data
         With RegVarDescData
             .RegVarName = RegVarName
             .RegVarDesc = RegVarDesc

@@ -69,14 +69,14 @@ NxtKeyEntry:
         For K = 0 To mDEFS.RegVarDescs.Count - 1
             RegVarDesc = mDEFS.RegVarDescs.Item(K)
 
-            If RegVarDesc.RegVar_ValidatedByUsr = False Then GoTo NxgDescEntry
+            If RegVarDesc.RegVar_ValidatedByUsr = False Then GoTo NxtDescEntry
 
             S = S + vbCrLf + vbTab + "<REGVAR>"
             S = S + vbCrLf + vbTab + vbTab + "<NAME>" + System.Security.SecurityElement.Escape(RegVarDesc.RegVarName) + "</NAME>"
             S = S + vbCrLf + vbTab + vbTab + "<DESC>" + System.Security.SecurityElement.Escape(RegVarDesc.RegVarDesc) + "</DESC>"
 
             S = S + vbCrLf + vbTab + "</REGVAR>"
-NxgDescEntry:
+NxtDescEntry:
         Next
 
         S = S + vbCrLf + "</TP_REG_VARS>"
