@@ -24,9 +24,7 @@ Public Class frmGetNewKeyVALUE
         Me.Close()
     End Sub
     Private Sub InitForm()
-        Dim MSG As String
-        MSG = "Change the VALUE for TP Registry KEY: '" & tKEY & "'" & vbCrLf
-        lblMSG.Text = MSG
+        lblMSG.Text = "Change the VALUE for TP Registry KEY: '" & tKEY & "'" & vbCrLf
         lblKIND.Text = "(ValueKind = '" & tKIND & "' - this cannot be changed)"
         lblOLD.Text = "Current VALUE for " & tKEY
         tbxOldValue.Text = tValue

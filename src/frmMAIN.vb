@@ -18,7 +18,6 @@ Public Class frmMAIN
             Exit Sub
         End If
 
-        ValleRix_Location = Nothing
         ValleRix_Location = CommonGetGarvaNixValue("loc", "ValleRix")
         DoInit()
         ' Me.Close inside DoInit does not stop this handler. This check is what skips the registry

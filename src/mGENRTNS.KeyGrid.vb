@@ -23,12 +23,11 @@ Partial Module mGENRTNS
                     Dim o As Object = settingsKey.GetValue(vn)
                     If TypeOf o Is Byte() Then o = BitConverter.ToString(o)
                     If TypeOf o Is String() Then o = Join(o, vbCrLf)
-                    Dim v As String = CStr(o)
 
                     Dim tkTemp As typeTP_RegKey = Nothing
 
                     tkTemp.rkKeyname = vn
-                    tkTemp.rkValue = v
+                    tkTemp.rkValue = CStr(o)
                     tkTemp.rkValueType = settingsKey.GetValueKind(vn)
 
                     ' A value kind not listed here leaves rkValueType_STRING as Nothing.
@@ -113,8 +112,6 @@ Partial Module mGENRTNS
 
         GetRKix = -1    '   Not found.
 
-        Exit Function
-
     End Function
 
     ''' <summary>
@@ -133,7 +130,6 @@ Partial Module mGENRTNS
         '\\   The INI file line is expected to have already been trimmed of leading
         '\\      and trailing spaces and does not begin with a ";" or "[".
 
-        Dim strFirst As String = vbNullString
         Dim intPos As Integer = 0
         Dim result As New typeTwoVars
 
@@ -141,8 +137,7 @@ Partial Module mGENRTNS
         ' InStr is 1-based and returns 0 when "=" is absent, so any nonzero position counts as
         ' found.
         If intPos Then
-            strFirst = Left(In_Line, intPos - 1)   '\\ Get everything before the =
-            result.v1 = strFirst
+            result.v1 = Left(In_Line, intPos - 1)   '\\ Get everything before the =
             result.v2 = Trim(Mid(In_Line, intPos + 1))    '\\ and everything after it
         End If
         Return result           '\\ Return the result

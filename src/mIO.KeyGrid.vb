@@ -20,9 +20,9 @@ Partial Module mIO
         ' missing attribute gives Nothing.
         For Each r In rddoc...<key>      '.Descendants("key")
             rvd = Nothing
-            rvd.rvdKeyName = CStr(r.@keyname)
-            rvd.rvdDesc = CStr(r.@keydesc)
-            rvd.rvdKeyValue = CStr(r.@keyvalue)
+            rvd.rvdKeyName = r.@keyname
+            rvd.rvdDesc = r.@keydesc
+            rvd.rvdKeyValue = r.@keyvalue
             RegVarDescs.Add(rvd)
         Next
 
@@ -41,11 +41,11 @@ Partial Module mIO
 
             rkey = Nothing
 
-            rkey.rkKeyname = CStr(nr.@keyname)  '  XML attribute axis property
-            rkey.rkDesc = CStr(nr.@keydesc)
+            rkey.rkKeyname = nr.@keyname  '  XML attribute axis property
+            rkey.rkDesc = nr.@keydesc
             ' Value is the element's whole text, less the line break SaveSettings writes after the
             ' value. The value type and obsolete mark are not stored, so they keep their defaults.
-            rkey.rkValue = CStr(nr.Value)
+            rkey.rkValue = nr.Value
             If rkey.rkValue.EndsWith(vbLf) Then rkey.rkValue = Left(rkey.rkValue, Len(rkey.rkValue) - 1)
 
             TP_RegKeys.Add(rkey)

@@ -17,7 +17,6 @@ Partial Public Module mIO
     Public Sub Write_TP_Reg_Settings()    'writes out the many keys that were added outside 
         Dim S As String
         Dim K As Integer
-        Dim KeyPath As String
         Dim isTPManagedFlag As Boolean
         Dim ikv As typeTP_RegKey
 
@@ -29,7 +28,6 @@ Partial Public Module mIO
 
             If ikv.Key_ValidatedByUsr = False OrElse ikv.Key_IsBad Then GoTo NxtKeyEntry
 
-            KeyPath = ikv.Key_Path
             isTPManagedFlag = False     'assume is not a running TP managed key; flag, if it is a known TP key
 
             If isTPManagedFlag = True Then GoTo NxtKeyEntry     'these are KNOWN & ALREADY KNOWN so leave out, otherwise ADD
