@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 3: the start, the key grid, and showing or hiding the obsolete rows.
+''' The start, the key grid, and showing or hiding the obsolete rows.
 ''' </summary>
 Public Class StartTests
     Inherits ProgramTest

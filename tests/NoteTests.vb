@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 4 to 7: editing a note, saving the notes, closing without saving, deleting an obsolete row.
+''' Editing a note, saving the notes, closing without saving, deleting an obsolete row.
 ''' </summary>
 Public Class NoteTests
     Inherits ProgramTest

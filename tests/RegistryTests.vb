@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 8 to 10: changing, deleting and adding a value in TP's Settings.
+''' Changing, deleting and adding a value in TP's Settings.
 ''' </summary>
 Public Class ChangeValueTests
     Inherits ProgramTest
